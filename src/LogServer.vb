@@ -1,0 +1,188 @@
+Imports System.ComponentModel
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+
+Public Class LogServer
+	Dim IP As String = Start.IP
+	Dim Port As String = Start.Port
+	Dim server1 As TcpListener
+	Dim clients As New TcpClient
+	Dim ipendpoint As New IPEndPoint(IPAddress.Any, CInt(Port))
+	Dim list As New List(Of Connection)
+	Public eins, zwei, lose, win As String
+
+	Private Structure Connection
+		Public stream As NetworkStream
+		Public streamw As StreamWriter
+		Public streamr As StreamReader
+		Public nick As String
+	End Structure
+
+    Public Sub SendToAllClients(ByVal s As String)
+        For Each con In list
+            Try
+                con.streamw.WriteLine(s)
+                con.streamw.Flush()
+
+            Catch
+            End Try
+        Next con
+    End Sub
+
+	Private Sub Form3_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+		Timer1.Start()
+		BackgroundWorker1.RunWorkerAsync()
+	End Sub
+
+	Private Sub ListenToConnection(ByVal con As Connection)
+		While True
+			Try
+				Dim s = con.streamr.ReadLine
+
+				Me.RichTextBox1.AppendText(s & vbNewLine)
+				SendToAllClients(s)
+			Catch
+				list.Remove(con)
+				RichTextBox1.AppendText(con.nick + " has exit.")
+				Exit While
+			End Try
+		End While
+	End Sub
+
+	Private Sub BackgroundWorker1_DoWork(sender As Object, e As DoWorkEventArgs) Handles BackgroundWorker1.DoWork
+		Control.CheckForIllegalCrossThreadCalls = False
+		Me.RichTextBox1.AppendText("Der Server läuft !" & vbNewLine)
+		server1 = New TcpListener(ipendpoint)
+		server1.Start()
+		While True
+			clients = server1.AcceptTcpClient
+			Dim con As New Connection()
+			con.stream = clients.GetStream
+			con.streamr = New StreamReader(con.stream)
+			con.streamw = New StreamWriter(con.stream)
+			con.nick = con.streamr.ReadLine
+			list.Add(con)
+			RichTextBox1.AppendText(con.nick + " has joined." & vbNewLine)
+			Dim t As New Threading.Thread(AddressOf Me.ListenToConnection)
+			t.Start(con)
+		End While
+	End Sub
+
+	Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+		For Each ein As String In RichTextBox1.Lines
+			If ein.Contains("1: SSPES|") Then
+				eins = ein.ToString.Split("|"c)(1)
+				For Each zweit As String In RichTextBox1.Lines
+					If zweit.Contains("2: SSPES|") Then
+						zwei = zweit.ToString.Split("|"c)(1)
+						Timer1.Stop()
+						If eins = "Schere" And zwei = "Papier" Then
+							lose = "2"
+							win = "1"
+						End If
+						If eins = "Papier" And zwei = "Schere" Then
+							lose = "1"
+							win = "2"
+						End If
+						If eins = "Papier" And zwei = "Stein" Then
+							lose = "2"
+							win = "1"
+						End If
+						If eins = "Stein" And zwei = "Papier" Then
+							lose = "1"
+							win = "2"
+						End If
+						If eins = "Stein" And zwei = "Echse" Then
+							lose = "2"
+							win = "1"
+						End If
+						If eins = "Echse" And zwei = "Stein" Then
+							lose = "1"
+							win = "2"
+						End If
+						If eins = "Echse" And zwei = "Spock" Then
+							lose = "2"
+							win = "1"
+						End If
+						If eins = "Spock" And zwei = "Echse" Then
+							lose = "1"
+							win = "2"
+						End If
+						If eins = "Spock" And zwei = "Schere" Then
+							lose = "2"
+							win = "1"
+						End If
+						If eins = "Schere" And zwei = "Spock" Then
+							lose = "1"
+							win = "2"
+						End If
+						If eins = "Schere" And zwei = "Echse" Then
+							lose = "2"
+							win = "1"
+						End If
+						If eins = "Echse" And zwei = "Schere" Then
+							lose = "1"
+							win = "2"
+						End If
+						If eins = "Echse" And zwei = "Papier" Then
+							lose = "2"
+							win = "1"
+						End If
+
+						If eins = "Papier" And zwei = "Echse" Then
+							lose = "1"
+							win = "2"
+						End If
+
+						If eins = "Papier" And zwei = "Spock" Then
+							lose = "2"
+							win = "1"
+						End If
+						If eins = "Spock" And zwei = "Papier" Then
+							lose = "1"
+							win = "2"
+						End If
+
+						If eins = "Spock" And zwei = "Stein" Then
+							lose = "2"
+							win = "1"
+						End If
+						If eins = "Stein" And zwei = "Spock" Then
+							lose = "1"
+							win = "2"
+						End If
+
+						If eins = "Stein" And zwei = "Schere" Then
+							lose = "2"
+							win = "1"
+						End If
+						If eins = "Schere" And zwei = "Stein" Then
+							lose = "1"
+							win = "2"
+						End If
+
+						If eins = zwei Then
+							win = "0"
+						End If
+						Dim todo As String = "Gewinner=" & win
+
+						SendToAllClients(todo)
+						RichTextBox1.AppendText(todo)
+					End If
+				Next
+			End If
+
+		Next
+	End Sub
+
+	Private Sub RichTextBox1_TextChanged(sender As Object, e As EventArgs) Handles RichTextBox1.TextChanged
+		If RichTextBox1.Text.Contains("2 has joined.") Then
+			RichTextBox1.Clear()
+			For Each ControlToDisable As Control In Me.Controls
+				ControlToDisable.Enabled = False
+			Next
+			MsgBox("Spieler2 ist bei getreten !" & vbNewLine & vbNewLine & "Das Spiel beginnt jetzt, wähle eine Geste aus !")
+		End If
+	End Sub
+End Class
