@@ -18,7 +18,8 @@ Public Class Client
     Private Sub Client_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
         ' Closing is blocked first and allowed only after Yes. Application.Exit then ends the
-        ' whole program, not just this form.
+        ' whole program, not just this form; the close it makes is not asked about again.
+        If e.CloseReason = CloseReason.ApplicationExitCall Then Return
         e.Cancel = True
 
         If MsgBox("Wollen Sie das Spiel wirklich beenden ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
@@ -252,6 +253,7 @@ Public Class Client
         PictureBox3.Image = Nothing
         ProgressBar1.Value = 0
         LogClient2.Timer1.Start()
+        Timer3.Start()
         TextBox1.Text = ""
         TextBox2.Text = ""
         TextBox3.Text = ""

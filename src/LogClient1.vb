@@ -14,9 +14,10 @@ Public Class LogClient1
     Public client As New TcpClient
     ''' <summary>
     ''' The thread is created with the form but started only after the streams exist, because Listen
-    ''' reads streamr. A Thread can be started only once.
+    ''' reads streamr. A Thread can be started only once. As a background thread it does not keep
+    ''' the program running once its windows are closed.
     ''' </summary>
-    Public t As New Thread(AddressOf Listen)
+    Public t As New Thread(AddressOf Listen) With {.IsBackground = True}
     Public nick As String = "1"
     Public pic As String
     Public picindex As Integer
@@ -26,12 +27,12 @@ Public Class LogClient1
 
         RichTextBox2.AppendText(s + vbCrLf)                                             'hinzufügen in die RichtTextBox
         ' Both tests run, so a line containing both "1:" and "2:" is written to the chat twice.
-        ' The chat shows only the text after the first "|"; a tagged line without "|" makes Split
-        ' return one element, and the index (1) throws.
-        If s.Contains("2:") Then                                                        'Wenn der String s (= Message) 2 entspricht, dann soll das mit in die ChatBox geschrieben werden
+        ' The chat shows only the text after the first "|"; lines without "|" ("1: solved") stay
+        ' out of the chat.
+        If s.Contains("2:") And s.Contains("|") Then                                     'Wenn der String s (= Message) 2 entspricht, dann soll das mit in die ChatBox geschrieben werden
             Chat1.RichTextBox1.AppendText("Spieler2: " + s.Split("|")(1) + vbCrLf)      'damit das Format übereinstimmt, wird der String gesplittet und der Text spricht 1 sagt...
         End If
-        If s.Contains("1:") Then
+        If s.Contains("1:") And s.Contains("|") Then
             Chat1.RichTextBox1.AppendText("Du: " + s.Split("|")(1) + vbCrLf)
         End If
     End Sub
@@ -43,9 +44,11 @@ Public Class LogClient1
         While client.Connected                                                          'Wenn die Verbindung zum Client besteht
             Try                                                                         'versuch,folgendes zu tun
                 Invoke(New DAddItem(AddressOf AddItem), streamr.ReadLine)               'Invoke ist gut, damit es nicht den Prozess überfordert
-            Catch
+            Catch When Not Environment.HasShutdownStarted                               'das Beenden des Programms ist kein Verbindungsfehler
                 MessageBox.Show("Verbindung zum Server nicht möglich!")                'wenn das nicht geht: Meldung, Client+Server Close
                 Application.Exit()
+                Exit While
+            Catch                                                                       'beim Beenden wird der Thread abgebrochen: keine Meldung mehr
             End Try
         End While
     End Sub

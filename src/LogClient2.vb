@@ -14,9 +14,10 @@ Public Class LogClient2
         Public clients As New TcpClient
         ''' <summary>
         ''' Listen reads streamr, so the thread is started only after the streams are created, and
-        ''' only once.
+        ''' only once. As a background thread it does not keep the program running once its windows
+        ''' are closed.
         ''' </summary>
-        Public t As New Thread(AddressOf Listen)
+        Public t As New Thread(AddressOf Listen) With {.IsBackground = True}
         Public nick As String = "2"
         Public pic As String
         Public picindex As Integer
@@ -24,11 +25,11 @@ Public Class LogClient2
         Sub AddItem(ByVal s As String)                                                      'Hinzufügen von Items(also auch Nachrichten) zur RichtTextBox
             RichTextBox1.AppendText(s + vbCrLf)                                             'Daten in der RichtTextBox hinzufügen
             ' Here "1:" is the opponent and "2:" is this player, mirrored from LogClient1. Both
-            ' tests run, and a tagged line without "|" makes the index (1) throw.
-            If s.Contains("1:") Then
+            ' tests run, and a tagged line without "|" stays out of the chat.
+            If s.Contains("1:") And s.Contains("|") Then
                 Chat2.RichTextBox1.AppendText("Spieler1: " + s.Split("|")(1) + vbCrLf)      'damit das Format übereinstimmt, wird der String gesplittet und der Text spricht 1 sagt...
             End If
-            If s.Contains("2:") Then
+            If s.Contains("2:") And s.Contains("|") Then
                 Chat2.RichTextBox1.AppendText("Du: " + s.Split("|")(1) + vbCrLf)
             End If
 
@@ -62,9 +63,11 @@ Public Class LogClient2
             While clients.Connected                                                     'Wenn Client1, dann empfange 
                 Try
                     Invoke(New DAddItem(AddressOf AddItem), streamr.ReadLine)           'Invoke ist gut, das es nicht den prozess überfordert
-                Catch
+                Catch When Not Environment.HasShutdownStarted                           'das Beenden des Programms ist kein Verbindungsfehler
                     MessageBox.Show("Verbindung zum Server nicht möglich!")                'wenn das nicht geht: Meldung, Client+Server Close
                     Application.Exit()
+                    Exit While
+                Catch                                                                   'beim Beenden wird der Thread abgebrochen: keine Meldung mehr
             End Try
             End While
         End Sub
@@ -116,7 +119,7 @@ Public Class LogClient2
                 Timer1.Stop()
                 Client.Result.Text = "Gleichstand !"
                 Client.Result.Visible = True
-                Client.PictureBox3.Image = Server.PictureBox1.Image
+                Client.PictureBox3.Image = Client.PictureBox1.Image
                 Client.Timer1.Start()
                 Client.ProgressBar1.Visible = True
             End If

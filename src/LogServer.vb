@@ -39,20 +39,22 @@ Public Class LogServer
 		While True
 			Try
 				Dim s = con.streamr.ReadLine
+				If s Is Nothing Then Throw New EndOfStreamException() ' Verbindung vom Spieler beendet
 
-				Me.RichTextBox1.AppendText(s & vbNewLine)
+				Invoke(New MethodInvoker(Sub() RichTextBox1.AppendText(s & vbNewLine)))
 				SendToAllClients(s)
-			Catch
+			Catch When Not Environment.HasShutdownStarted
 				list.Remove(con)
-				RichTextBox1.AppendText(con.nick + " has exit.")
+				Invoke(New MethodInvoker(Sub() RichTextBox1.AppendText(con.nick + " has exit.")))
 				Exit While
+			Catch ' beim Beenden des Programms wird der Thread abgebrochen: nichts mehr zu melden
 			End Try
 		End While
 	End Sub
 
 	Private Sub BackgroundWorker1_DoWork(sender As Object, e As DoWorkEventArgs) Handles BackgroundWorker1.DoWork
 		Control.CheckForIllegalCrossThreadCalls = False
-		Me.RichTextBox1.AppendText("Der Server läuft !" & vbNewLine)
+		Invoke(New MethodInvoker(Sub() RichTextBox1.AppendText("Der Server läuft !" & vbNewLine)))
 		server1 = New TcpListener(ipendpoint)
 		server1.Start()
 		While True
@@ -63,8 +65,8 @@ Public Class LogServer
 			con.streamw = New StreamWriter(con.stream)
 			con.nick = con.streamr.ReadLine
 			list.Add(con)
-			RichTextBox1.AppendText(con.nick + " has joined." & vbNewLine)
-			Dim t As New Threading.Thread(AddressOf Me.ListenToConnection)
+			Invoke(New MethodInvoker(Sub() RichTextBox1.AppendText(con.nick + " has joined." & vbNewLine)))
+			Dim t As New Threading.Thread(AddressOf Me.ListenToConnection) With {.IsBackground = True}
 			t.Start(con)
 		End While
 	End Sub
@@ -179,8 +181,8 @@ Public Class LogServer
 	Private Sub RichTextBox1_TextChanged(sender As Object, e As EventArgs) Handles RichTextBox1.TextChanged
 		If RichTextBox1.Text.Contains("2 has joined.") Then
 			RichTextBox1.Clear()
-			For Each ControlToDisable As Control In Me.Controls
-				ControlToDisable.Enabled = False
+			For Each ControlToEnable As Control In Server.Controls
+				ControlToEnable.Enabled = True
 			Next
 			MsgBox("Spieler2 ist bei getreten !" & vbNewLine & vbNewLine & "Das Spiel beginnt jetzt, wähle eine Geste aus !")
 		End If

@@ -11,7 +11,9 @@ Public Class Server
 
     Private Sub Server_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is blocked by default and only allowed after the user confirms; Application.Exit
-        ' then also closes the log windows opened in Load.
+        ' then also closes the log windows opened in Load, and raises this event again, which needs
+        ' no second question.
+        If e.CloseReason = CloseReason.ApplicationExitCall Then Return
         e.Cancel = True
         If MsgBox("Wollen Sie das Spiel wirklich beenden ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             e.Cancel = False
@@ -282,6 +284,7 @@ Public Class Server
         ProgressBar1.Value = 0
         LogClient1.Timer1.Start()
         LogServer.Timer1.Start()
+        Timer3.Start()
         TextBox1.Text = ""
         TextBox2.Text = ""
         TextBox3.Text = ""
