@@ -54,6 +54,7 @@ Public Class LogServer
 
 	Private Sub BackgroundWorker1_DoWork(sender As Object, e As DoWorkEventArgs) Handles BackgroundWorker1.DoWork
 		Control.CheckForIllegalCrossThreadCalls = False
+		' Die RichTextBox gehört dem UI-Thread: Invoke schreibt dort hinein (Mono zeichnet nur dort sicher).
 		Invoke(New MethodInvoker(Sub() RichTextBox1.AppendText("Der Server läuft !" & vbNewLine)))
 		server1 = New TcpListener(ipendpoint)
 		server1.Start()
