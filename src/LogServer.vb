@@ -35,17 +35,22 @@ Public Class LogServer
 		BackgroundWorker1.RunWorkerAsync()
 	End Sub
 
+	' Die RichTextBox gehört dem UI-Thread: die Threads des Servers schreiben über Invoke hinein (Mono zeichnet nur dort sicher).
+	Private Sub AppendLog(ByVal text As String)
+		Invoke(New MethodInvoker(Sub() RichTextBox1.AppendText(text)))
+	End Sub
+
 	Private Sub ListenToConnection(ByVal con As Connection)
 		While True
 			Try
 				Dim s = con.streamr.ReadLine
 				If s Is Nothing Then Throw New EndOfStreamException() ' Verbindung vom Spieler beendet
 
-				Invoke(New MethodInvoker(Sub() RichTextBox1.AppendText(s & vbNewLine)))
+				AppendLog(s & vbNewLine)
 				SendToAllClients(s)
 			Catch When Not Environment.HasShutdownStarted
 				list.Remove(con)
-				Invoke(New MethodInvoker(Sub() RichTextBox1.AppendText(con.nick + " has exit.")))
+				AppendLog(con.nick + " has exit.")
 				Exit While
 			Catch ' beim Beenden des Programms wird der Thread abgebrochen: nichts mehr zu melden
 			End Try
@@ -54,8 +59,7 @@ Public Class LogServer
 
 	Private Sub BackgroundWorker1_DoWork(sender As Object, e As DoWorkEventArgs) Handles BackgroundWorker1.DoWork
 		Control.CheckForIllegalCrossThreadCalls = False
-		' Die RichTextBox gehört dem UI-Thread: Invoke schreibt dort hinein (Mono zeichnet nur dort sicher).
-		Invoke(New MethodInvoker(Sub() RichTextBox1.AppendText("Der Server läuft !" & vbNewLine)))
+		AppendLog("Der Server läuft !" & vbNewLine)
 		server1 = New TcpListener(ipendpoint)
 		server1.Start()
 		While True
@@ -66,7 +70,7 @@ Public Class LogServer
 			con.streamw = New StreamWriter(con.stream)
 			con.nick = con.streamr.ReadLine
 			list.Add(con)
-			Invoke(New MethodInvoker(Sub() RichTextBox1.AppendText(con.nick + " has joined." & vbNewLine)))
+			AppendLog(con.nick + " has joined." & vbNewLine)
 			Dim t As New Threading.Thread(AddressOf Me.ListenToConnection) With {.IsBackground = True}
 			t.Start(con)
 		End While
