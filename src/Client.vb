@@ -158,14 +158,15 @@ Public Class Client
                 ' Round is compared as text, so the game ends only when the label reads exactly
                 ' "5".
                 If Round.Text = "5" Then
-                    ' Opacity 0 hides the window without closing it, so FormClosing and its prompt
-                    ' are not raised.
+                    ' Opacity 0 hides the window for the verdict; Application.Exit then ends the
+                    ' program, and FormClosing does not ask again for that close.
                     Me.Opacity = 0
                     If P1 < P11 Then
                         MsgBox("Das Spiel ist aus ! Sie haben verloren !")
                     Else
                         MsgBox("Das Spiel ist aus ! Sie haben gewonnen !")
                     End If
+                    Application.Exit()
                 End If
             Else
                 LogClient2.streamw.WriteLine("2: unsolved")
@@ -203,6 +204,7 @@ Public Class Client
                     Else
                         MsgBox("Das Spiel ist aus ! Sie haben gewonnen !")
                     End If
+                    Application.Exit()
                 End If
             End If
         End If
@@ -261,8 +263,8 @@ Public Class Client
         TabControl1.SelectedTab = Auswählen
         Result.Visible = False
         ProgressBar1.Visible = False
-        Button4.Enabled = False
         Ergebnis2.Text = "..."
+        Button4.Enabled = False ' after the reset, whose TextChanged enables Button4
 
         Dim P1 As Integer = CInt(Punkte.Text)
         Dim P11 As Integer = CInt(Punkte2.Text)
@@ -274,6 +276,7 @@ Public Class Client
             Else
                 MsgBox("Das Spiel ist aus ! Sie haben gewonnen !")
             End If
+            Application.Exit()
         End If
     End Sub
     Private Sub Client_LocationChanged(sender As Object, e As EventArgs) Handles Me.LocationChanged

@@ -27,10 +27,10 @@ Public Class LogClient1
 
         RichTextBox2.AppendText(s + vbCrLf)                                             'hinzufügen in die RichtTextBox
         ' Both tests run, so a line containing both "1:" and "2:" is written to the chat twice.
-        ' The chat shows only the text after the first "|"; lines without "|" ("1: solved") stay
-        ' out of the chat.
+        ' The chat shows only the text after the first "|", of the opponent's question only the part
+        ' before "#" (not its answer); lines without "|" ("1: solved") stay out of the chat.
         If s.Contains("2:") And s.Contains("|") Then                                     'Wenn der String s (= Message) 2 entspricht, dann soll das mit in die ChatBox geschrieben werden
-            Chat1.RichTextBox1.AppendText("Spieler2: " + s.Split("|")(1) + vbCrLf)      'damit das Format übereinstimmt, wird der String gesplittet und der Text spricht 1 sagt...
+            Chat1.RichTextBox1.AppendText("Spieler2: " + s.Split("|")(1).Split("#")(0) + vbCrLf)      'damit das Format übereinstimmt, wird der String gesplittet und der Text spricht 1 sagt...
         End If
         If s.Contains("1:") And s.Contains("|") Then
             Chat1.RichTextBox1.AppendText("Du: " + s.Split("|")(1) + vbCrLf)

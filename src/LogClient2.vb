@@ -25,9 +25,10 @@ Public Class LogClient2
         Sub AddItem(ByVal s As String)                                                      'Hinzufügen von Items(also auch Nachrichten) zur RichtTextBox
             RichTextBox1.AppendText(s + vbCrLf)                                             'Daten in der RichtTextBox hinzufügen
             ' Here "1:" is the opponent and "2:" is this player, mirrored from LogClient1. Both
-            ' tests run, and a tagged line without "|" stays out of the chat.
+            ' tests run, and a tagged line without "|" stays out of the chat; of the opponent's
+            ' question the chat shows only the part before "#", not its answer.
             If s.Contains("1:") And s.Contains("|") Then
-                Chat2.RichTextBox1.AppendText("Spieler1: " + s.Split("|")(1) + vbCrLf)      'damit das Format übereinstimmt, wird der String gesplittet und der Text spricht 1 sagt...
+                Chat2.RichTextBox1.AppendText("Spieler1: " + s.Split("|")(1).Split("#")(0) + vbCrLf)      'damit das Format übereinstimmt, wird der String gesplittet und der Text spricht 1 sagt...
             End If
             If s.Contains("2:") And s.Contains("|") Then
                 Chat2.RichTextBox1.AppendText("Du: " + s.Split("|")(1) + vbCrLf)

@@ -19,15 +19,18 @@ Public Class LogServer
 		Public nick As String
 	End Structure
 
+    ' Die Liste wird von mehreren Threads benutzt: Senden, Beitreten und Verlassen nur unter SyncLock list.
     Public Sub SendToAllClients(ByVal s As String)
-        For Each con In list
-            Try
-                con.streamw.WriteLine(s)
-                con.streamw.Flush()
+        SyncLock list
+            For Each con In list
+                Try
+                    con.streamw.WriteLine(s)
+                    con.streamw.Flush()
 
-            Catch
-            End Try
-        Next con
+                Catch
+                End Try
+            Next con
+        End SyncLock
     End Sub
 
 	Private Sub Form3_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -49,7 +52,9 @@ Public Class LogServer
 				AppendLog(s & vbNewLine)
 				SendToAllClients(s)
 			Catch When Not Environment.HasShutdownStarted
-				list.Remove(con)
+				SyncLock list
+					list.Remove(con)
+				End SyncLock
 				AppendLog(con.nick + " has exit.")
 				Exit While
 			Catch ' beim Beenden des Programms wird der Thread abgebrochen: nichts mehr zu melden
@@ -69,7 +74,9 @@ Public Class LogServer
 			con.streamr = New StreamReader(con.stream)
 			con.streamw = New StreamWriter(con.stream)
 			con.nick = con.streamr.ReadLine
-			list.Add(con)
+			SyncLock list
+				list.Add(con)
+			End SyncLock
 			AppendLog(con.nick + " has joined." & vbNewLine)
 			Dim t As New Threading.Thread(AddressOf Me.ListenToConnection) With {.IsBackground = True}
 			t.Start(con)
@@ -176,6 +183,7 @@ Public Class LogServer
 
 						SendToAllClients(todo)
 						RichTextBox1.AppendText(todo)
+						Exit Sub ' eine Entscheidung je Runde, auch wenn das Log mehrere Züge eines Spielers hält
 					End If
 				Next
 			End If

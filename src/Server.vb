@@ -177,7 +177,8 @@ Public Class Server
             Dim Merken As Integer = Punkte.Text
             Dim Merken2 As Integer = Punkte2.Text
             ' Round.Text is compared as a string, so the game ends only when it reads exactly "5".
-            ' A tie in points falls to the Else branch and counts as a win.
+            ' A tie in points falls to the Else branch and counts as a win. The host does not end here:
+            ' its relay still serves player 2, who is yet to see this result and the verdict.
             If Round.Text = "5" Then
                 Me.Opacity = 0
                 If Merken < Merken2 Then
@@ -292,8 +293,8 @@ Public Class Server
         TabControl1.SelectedTab = Auswählen
         Result.Visible = False
         ProgressBar1.Visible = False
-        Button4.Enabled = False
         Ergebnis2.Text = "..."
+        Button4.Enabled = False ' after the reset, whose TextChanged enables Button4
         Dim Merken As Integer = Punkte.Text
         Dim Merken2 As Integer = Punkte2.Text
         If Round.Text = "5" Then

@@ -99,6 +99,8 @@ Public Class GameTests
                         Forms.LogServer.Timer1.Start()
                     Next
                 Next
+                peer.Close() ' while the relay's window is open: it logs the exit there
+                WaitFor(Function() Forms.LogServer.RichTextBox1.Text.Contains("p has exit."), "relay's exit line")
             End Sub)
     End Sub
 
@@ -135,6 +137,7 @@ Public Class GameTests
                 Forms.Client.Button3.PerformClick()
                 Assert.Equal("Keine Antwort gewählt !", Boxes.Last)
                 Question("Paris")
+                Assert.Contains("Spieler1: Hauptstadt?", Forms.Chat2.RichTextBox1.Lines)
                 Assert.Same(Forms.Server.Abwarten, Forms.Server.TabControl1.SelectedTab)
                 Assert.Equal("Richtig !", Forms.Server.Ergebnis2.Text)
                 Assert.Equal({"0", "2"}, {Forms.Server.Punkte.Text, Forms.Server.Punkte2.Text})
@@ -148,7 +151,7 @@ Public Class GameTests
     End Sub
 
     <Fact>
-    Sub Second_question_reaches_the_askers_scores()
+    Sub Second_question_reaches_the_askers_scores_and_a_tie_at_round_5_counts_as_a_win()
         Run(Sub()
                 Play()
                 Round(2, 1)
@@ -160,22 +163,27 @@ Public Class GameTests
                 Assert.Contains("Ihre Antwort war falsch ! Sie verlieren 1 Punkt !", Boxes)
                 Assert.Equal({"1", "1"}, {Forms.Client.Punkte.Text, Forms.Client.Punkte2.Text})
                 Assert.Equal({"1", "1"}, {Forms.Server.Punkte.Text, Forms.Server.Punkte2.Text})
+                Dim game = Forms.Server
+                game.Round.Text = "5"
+                game.Button4.PerformClick()
+                Assert.Equal("Das Spiel ist aus ! Sie haben gewonnen !", Boxes.Last)
+                Assert.True(game.IsDisposed)
             End Sub)
     End Sub
 
     <Fact>
-    Sub Game_ends_after_round_5_with_the_verdict_and_a_tie_counts_as_a_win()
+    Sub Game_ends_after_round_5_with_the_answerers_verdict_and_the_program_ends()
         Run(Sub()
                 Play()
-                For r = 1 To 5
-                    If r > 1 Then Forms.Server.Button4.PerformClick()
-                    Round(2, 1)
-                    Question("Rom")
+                Dim game = Forms.Client
+                For r = 1 To 4
+                    Round(1, 2)
+                    Question("Rom", hostAsks:=False)
+                    Forms.Client.Button4.PerformClick()
                 Next
-                Assert.Equal("Das Spiel ist aus ! Sie haben verloren !", Boxes.Last)
-                Dim game = Forms.Server
-                game.Punkte.Text = game.Punkte2.Text
-                game.Button4.PerformClick()
+                Assert.Contains("Spieler2: Hauptstadt?", Forms.Chat1.RichTextBox1.Lines)
+                Round(2, 1)
+                Question("Rom")
                 Assert.Equal("Das Spiel ist aus ! Sie haben gewonnen !", Boxes.Last)
                 Assert.True(game.IsDisposed)
             End Sub)

@@ -121,15 +121,18 @@ Module Ui
                     Forms.Client.TabControl1.SelectedTab IsNot Forms.Client.Ergebnis, "end of the round")
     End Sub
 
-    ''' <summary>After player 1 has won: player 1 asks, player 2 answers, and player 1 sees the result.</summary>
-    Sub Question(answer As String)
-        Forms.Server.TextBox1.Text = "Hauptstadt?"
-        Forms.Server.TextBox2.Text = "Paris"
-        Forms.Server.Button2.PerformClick()
-        WaitFor(Function() Forms.Client.TextBox3.Text = "Hauptstadt?", "question at player 2")
-        Forms.Client.TextBox4.Text = answer
-        Forms.Client.Button3.PerformClick()
-        WaitFor(Function() Forms.Server.Ergebnis2.Text <> "...", "result at player 1")
+    ''' <summary>After the winner's round (player 1's unless hostAsks is False): the winner asks, the other answers, and the winner sees the result, unless that answer ended the game.</summary>
+    Sub Question(answer As String, Optional hostAsks As Boolean = True)
+        Dim asker As Form = If(hostAsks, CType(Forms.Server, Form), Forms.Client)
+        Dim answerer As Form = If(hostAsks, CType(Forms.Client, Form), Forms.Server)
+        Dim item = Function(game As Form, name As String) game.Controls.Find(name, True)(0)
+        item(asker, "TextBox1").Text = "Hauptstadt?"
+        item(asker, "TextBox2").Text = "Paris"
+        CType(item(asker, "Button2"), Button).PerformClick()
+        WaitFor(Function() item(answerer, "TextBox3").Text = "Hauptstadt?", "question at the answerer")
+        item(answerer, "TextBox4").Text = answer
+        CType(item(answerer, "Button3"), Button).PerformClick()
+        WaitFor(Function() answerer.IsDisposed OrElse item(asker, "Ergebnis2").Text <> "...", "result at the asker")
     End Sub
 
     ''' <summary>Both players in one game, the host's window unlocked by the join.</summary>
