@@ -53,7 +53,7 @@ Public Class LogClient1
         End While
     End Sub
 
-    Private Sub Form1_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+    Private Sub LogClient1_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
 
         nick = "1"
         MsgBox("Sie sind Spieler1 !")

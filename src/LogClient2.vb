@@ -35,7 +35,7 @@ Public Class LogClient2
             End If
 
         End Sub
-        Sub Form1_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+        Sub LogClient2_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
 
         nick = "2"
         MsgBox("Sie sind Spieler2 !")

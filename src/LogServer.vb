@@ -33,7 +33,7 @@ Public Class LogServer
         End SyncLock
     End Sub
 
-	Private Sub Form3_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+	Private Sub LogServer_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 		Timer1.Start()
 		BackgroundWorker1.RunWorkerAsync()
 	End Sub

@@ -21,7 +21,7 @@ Public Class Server
         End If
     End Sub
 
-    Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Server_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ToolStripLabel1.Text = "IP: " + IP
         ToolStripLabel2.Text = "Port: " + Port
         LogServer.Show()
