@@ -90,7 +90,7 @@ Public Class LogClient1
         ' result line stops the timer.
         For Each line In RichTextBox2.Lines                                             'Für alles in RichTextBox suchen
             If line.Contains("2: SSPES|") Then                                          'wenn String SSPES| enthält, soll das Bild wiedergegeben werden
-                pic = line.ToString.Split("|")(1)
+                pic = line.Split("|")(1)
                 ' An unknown pick keeps the previous picindex, which starts at 0. These indices
                 ' must follow the image order in Server.ImageList1.
                 If pic = "Schere" Then

@@ -82,7 +82,7 @@ Public Class LogClient2
             ' Only lines from player one set the opponent picture. An unknown pick keeps the
             ' previous picindex, and the indices must follow the order in Client.ImageList1.
             If line.Contains("1: SSPES|") Then
-                pic = line.ToString.Split("|")(1)
+                pic = line.Split("|")(1)
                 If pic = "Schere" Then
                     picindex = 0
                 End If

@@ -6,8 +6,8 @@ Imports System.Net.Sockets
 Public Class LogServer
 	Dim IP As String = Start.IP
 	Dim Port As String = Start.Port
-	Dim server1 As TcpListener
-	Dim clients As New TcpClient
+	Dim listener As TcpListener
+	Dim client As New TcpClient
 	Dim ipendpoint As New IPEndPoint(IPAddress.Any, CInt(Port))
 	Dim list As New List(Of Connection)
 	Public eins, zwei, lose, win As String
@@ -65,12 +65,12 @@ Public Class LogServer
 	Private Sub BackgroundWorker1_DoWork(sender As Object, e As DoWorkEventArgs) Handles BackgroundWorker1.DoWork
 		Control.CheckForIllegalCrossThreadCalls = False
 		AppendLog("Der Server läuft !" & vbNewLine)
-		server1 = New TcpListener(ipendpoint)
-		server1.Start()
+		listener = New TcpListener(ipendpoint)
+		listener.Start()
 		While True
-			clients = server1.AcceptTcpClient
+			client = listener.AcceptTcpClient
 			Dim con As New Connection()
-			con.stream = clients.GetStream
+			con.stream = client.GetStream
 			con.streamr = New StreamReader(con.stream)
 			con.streamw = New StreamWriter(con.stream)
 			con.nick = con.streamr.ReadLine
@@ -84,12 +84,12 @@ Public Class LogServer
 	End Sub
 
 	Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-		For Each ein As String In RichTextBox1.Lines
-			If ein.Contains("1: SSPES|") Then
-				eins = ein.ToString.Split("|"c)(1)
-				For Each zweit As String In RichTextBox1.Lines
-					If zweit.Contains("2: SSPES|") Then
-						zwei = zweit.ToString.Split("|"c)(1)
+		For Each line1 As String In RichTextBox1.Lines
+			If line1.Contains("1: SSPES|") Then
+				eins = line1.Split("|"c)(1)
+				For Each line2 As String In RichTextBox1.Lines
+					If line2.Contains("2: SSPES|") Then
+						zwei = line2.Split("|"c)(1)
 						Timer1.Stop()
 						If eins = "Schere" And zwei = "Papier" Then
 							lose = "2"
@@ -179,10 +179,10 @@ Public Class LogServer
 						If eins = zwei Then
 							win = "0"
 						End If
-						Dim todo As String = "Gewinner=" & win
+						Dim message As String = "Gewinner=" & win
 
-						SendToAllClients(todo)
-						RichTextBox1.AppendText(todo)
+						SendToAllClients(message)
+						RichTextBox1.AppendText(message)
 						Exit Sub ' eine Entscheidung je Runde, auch wenn das Log mehrere Züge eines Spielers hält
 					End If
 				Next
