@@ -151,17 +151,14 @@ Public Class Client
                 Ergebnis2.Text = "..."
 
                 ' The scores are read back from the labels. A tie counts as a win here, because
-                ' only P1 < P11 loses.
-                Dim P1 As Integer = CInt(Punkte.Text)
-                Dim P11 As Integer = CInt(Punkte2.Text)
-
+                ' only fewer points than the opponent lose.
                 ' Round is compared as text, so the game ends only when the label reads exactly
                 ' "5".
                 If Round.Text = "5" Then
                     ' Opacity 0 hides the window for the verdict; Application.Exit then ends the
                     ' program, and FormClosing does not ask again for that close.
                     Me.Opacity = 0
-                    If P1 < P11 Then
+                    If CInt(Punkte.Text) < CInt(Punkte2.Text) Then
                         MsgBox("Das Spiel ist aus ! Sie haben verloren !")
                     Else
                         MsgBox("Das Spiel ist aus ! Sie haben gewonnen !")
@@ -194,12 +191,9 @@ Public Class Client
                 Ergebnis2.Text = "..."
 
 
-                Dim P1 As Integer = CInt(Punkte.Text)
-                Dim P11 As Integer = CInt(Punkte2.Text)
-
                 If Round.Text = "5" Then
                     Me.Opacity = 0
-                    If P1 < P11 Then
+                    If CInt(Punkte.Text) < CInt(Punkte2.Text) Then
                         MsgBox("Das Spiel ist aus ! Sie haben verloren !")
                     Else
                         MsgBox("Das Spiel ist aus ! Sie haben gewonnen !")
@@ -266,12 +260,9 @@ Public Class Client
         Ergebnis2.Text = "..."
         Button4.Enabled = False ' after the reset, whose TextChanged enables Button4
 
-        Dim P1 As Integer = CInt(Punkte.Text)
-        Dim P11 As Integer = CInt(Punkte2.Text)
-
         If Round.Text = "5" Then
             Me.Opacity = 0
-            If P1 < P11 Then
+            If CInt(Punkte.Text) < CInt(Punkte2.Text) Then
                 MsgBox("Das Spiel ist aus ! Sie haben verloren !")
             Else
                 MsgBox("Das Spiel ist aus ! Sie haben gewonnen !")

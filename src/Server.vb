@@ -174,14 +174,12 @@ Public Class Server
             ProgressBar1.Visible = False
             Button4.Enabled = False
             Ergebnis2.Text = "..."
-            Dim Merken As Integer = Punkte.Text
-            Dim Merken2 As Integer = Punkte2.Text
             ' Round.Text is compared as a string, so the game ends only when it reads exactly "5".
             ' A tie in points falls to the Else branch and counts as a win. The host does not end here:
             ' its relay still serves player 2, who is yet to see this result and the verdict.
             If Round.Text = "5" Then
                 Me.Opacity = 0
-                If Merken < Merken2 Then
+                If CInt(Punkte.Text) < CInt(Punkte2.Text) Then
                     MsgBox("Das Spiel ist aus ! Sie haben verloren !")
                 Else
                     MsgBox("Das Spiel ist aus ! Sie haben gewonnen !")
@@ -215,11 +213,9 @@ Public Class Server
             ProgressBar1.Visible = False
             Button4.Enabled = False
             Ergebnis2.Text = "..."
-            Dim Merken3 As Integer = Punkte.Text
-            Dim Merken4 As Integer = Punkte2.Text
             If Round.Text = "5" Then
                 Me.Opacity = 0
-                If Merken3 < Merken4 Then
+                If CInt(Punkte.Text) < CInt(Punkte2.Text) Then
                     MsgBox("Das Spiel ist aus ! Sie haben verloren !")
                 Else
                     MsgBox("Das Spiel ist aus ! Sie haben gewonnen !")
@@ -295,11 +291,9 @@ Public Class Server
         ProgressBar1.Visible = False
         Ergebnis2.Text = "..."
         Button4.Enabled = False ' after the reset, whose TextChanged enables Button4
-        Dim Merken As Integer = Punkte.Text
-        Dim Merken2 As Integer = Punkte2.Text
         If Round.Text = "5" Then
             Me.Opacity = 0
-            If Merken < Merken2 Then
+            If CInt(Punkte.Text) < CInt(Punkte2.Text) Then
                 MsgBox("Das Spiel ist aus ! Sie haben verloren !")
                 Application.Exit()
             Else
