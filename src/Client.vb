@@ -69,7 +69,7 @@ Public Class Client
         ProgressBar1.Increment(1)
         ' ProgressBar1.Maximum is 3 and Timer1 ticks every 1000 ms, so the result stays on screen
         ' for about three seconds.
-        If ProgressBar1.Value = 3 Then
+        If ProgressBar1.Value = ProgressBar1.Maximum Then
             Timer1.Stop()
 
             ' The result strings must match those written to Result exactly. The winner goes to

@@ -83,7 +83,7 @@ Public Class Server
     ''' </summary>
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         ProgressBar1.Increment(1)
-        If ProgressBar1.Value = 3 Then
+        If ProgressBar1.Value = ProgressBar1.Maximum Then
             Timer1.Stop()
             ' These checks compare against the exact texts written into Result, so any change to
             ' those texts must be made in both places.
